@@ -8,7 +8,7 @@ Public Class frm_Main
     ''' </summary>
     Private Property isConnected As Boolean
         Get
-            Return (USB_Port IsNot Nothing)
+            Return (Main.USB_Port IsNot Nothing)
         End Get
         Set(ByVal value As Boolean)
             If value Then
@@ -17,7 +17,7 @@ Public Class frm_Main
                 ' The port poll runs only while connected.
                 Timer1.Start()
             Else
-                USB_Port = Nothing
+                Main.USB_Port = Nothing
                 l_State.ForeColor = Color.Red
                 l_State.Text = My.Resources.Disconnected
                 Timer1.Stop()
@@ -37,12 +37,12 @@ Public Class frm_Main
 
     Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Timer1.Tick
         Dim found As Boolean
-        If USB_Port Is Nothing Then
+        If Main.USB_Port Is Nothing Then
             Exit Sub
         End If
         found = False
         For Each port As String In My.Computer.Ports.SerialPortNames
-            If port = USB_Port.PortName Then
+            If port = Main.USB_Port.PortName Then
                 found = True
                 Exit For
             End If
@@ -57,35 +57,35 @@ Public Class frm_Main
         Dim frm As New frm_Connection(Me)
         frm.ShowDialog()
         ' The connection state is re-read from USB_Port after the dialog closes.
-        isConnected = USB_Port IsNot Nothing
+        isConnected = Main.USB_Port IsNot Nothing
         If Not isConnected Then
             Dim ret As MsgBoxResult
             ret = MsgBox(My.Resources.Manual_Connect, MsgBoxStyle.YesNo)
             If ret = MsgBoxResult.Yes Then
                 Dim manuell As New frm_ManuellConnect(Me)
                 manuell.ShowDialog()
-                isConnected = USB_Port IsNot Nothing
+                isConnected = Main.USB_Port IsNot Nothing
             End If
         End If
     End Sub
 
     Private Sub cmd_Update_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_Update.Click
-        Dim frm As New frm_Update(USB_Port)
+        Dim frm As New frm_Update(Main.USB_Port)
         frm.ShowDialog()
     End Sub
 
     Private Sub cmd_WiFiConfig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_WiFiConfig.Click
-        Dim frm As New frm_WiFiConfig(USB_Port)
+        Dim frm As New frm_WiFiConfig(Main.USB_Port)
         frm.ShowDialog()
     End Sub
 
     Private Sub cmd_DCCConfig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_DCCConfig.Click
-        Dim frm As New frm_DCCConfig(USB_Port)
+        Dim frm As New frm_DCCConfig(Main.USB_Port)
         frm.ShowDialog()
     End Sub
 
     Private Sub cmd_DisplayConfig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_DisplayConfig.Click
-        Dim frm As New frm_DisplayConfig(USB_Port)
+        Dim frm As New frm_DisplayConfig(Main.USB_Port)
         frm.ShowDialog()
     End Sub
 
