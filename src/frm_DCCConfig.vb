@@ -12,6 +12,7 @@ Public Class frm_DCCConfig
         Port.Connect()
         Port.Send("<RA>")
         isActive = False
+        Timer1.Start()
         ' Fügen Sie Initialisierungen nach dem InitializeComponent()-Aufruf hinzu.
         AddKeyDownHandler(Me)
     End Sub

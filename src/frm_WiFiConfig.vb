@@ -21,6 +21,7 @@ Public Class frm_WiFiConfig
         Port.Connect()
         Port.Send("<RW>")
         isActive = False
+        Timer1.Start()
 
         AddKeyDownHandler(Me)
 
