@@ -1,0 +1,173 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports MW_ConfigTool
+Imports MW_ConfigTool.My
+Imports Res = MW_ConfigTool.My.Resources.Resources
+Imports Xunit
+
+' The tests share one serial port, one update server and the program's module state.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' A stand-in from stubs/, started by New and stopped by Dispose.
+''' </summary>
+Friend NotInheritable Class StandIn
+    Implements IDisposable
+
+    Private ReadOnly Script As Process
+
+    Private Sub New(Command As String, Ready As Func(Of Boolean))
+        Script = Process.Start("bash", Command)
+        Assert.True(UI.WaitFor(Ready), "stand-in did not start: " & Command)
+    End Sub
+
+    ''' <summary>
+    ''' The measuring car on /dev/ttyUSB0. An uploaded firmware image goes to Image.
+    ''' </summary>
+    Friend Shared Function Car(Optional Image As String = "/tmp/measuring-car-test.bin") As StandIn
+        File.Delete(Image)
+        Dim Started As Date = Now
+        ' The car program sends its first header half a second after it has started.
+        Return New StandIn(Repo("stubs/measuring-car.sh") & " " & Image,
+                           Function() File.Exists("/dev/ttyUSB0") AndAlso Now > Started.AddSeconds(2))
+    End Function
+
+    ''' <summary>
+    ''' The update server, serving a versions file that says CT:Version.
+    ''' </summary>
+    Friend Shared Function UpdateServer(Version As String) As StandIn
+        Dim Folder As String = Path.Combine(Path.GetTempPath(), "update-server-test")
+        Directory.CreateDirectory(Folder)
+        File.WriteAllText(Path.Combine(Folder, "55050_Versions.txt"), "CT:" & Version & vbCrLf & "MW:1.10" & vbCrLf & "PA:1.00" & vbCrLf)
+        Return New StandIn(Repo("stubs/update-server.sh") & " " & Folder, AddressOf ServerAnswers)
+    End Function
+
+    Private Shared Function ServerAnswers() As Boolean
+        Try
+            Using Client As New Net.Sockets.TcpClient("127.0.0.1", 80)
+                Return True
+            End Using
+        Catch ex As Net.Sockets.SocketException
+            Return False
+        End Try
+    End Function
+
+    Friend Shared Function Repo(RelativePath As String) As String
+        Dim Folder As String = AppDomain.CurrentDomain.BaseDirectory
+        While Not Directory.Exists(Path.Combine(Folder, "stubs"))
+            Folder = Path.GetDirectoryName(Folder.TrimEnd("/"c))
+        End While
+        Return Path.Combine(Folder, RelativePath)
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Process.Start("kill", Script.Id.ToString()).WaitForExit()
+        Script.WaitForExit(10000)
+    End Sub
+End Class
+
+Friend Module UI
+    ''' <summary>
+    ''' Keeps the UI running until Condition holds; False when Seconds have passed first.
+    ''' </summary>
+    Friend Function WaitFor(Condition As Func(Of Boolean), Optional Seconds As Double = 10) As Boolean
+        Dim Deadline As Date = Now.AddSeconds(Seconds)
+        While Not Condition()
+            If Now > Deadline Then Return False
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        End While
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' A new main window, made by the program's start (My.Application.OnCreateMainForm) and shown.
+    ''' </summary>
+    Friend Function MainWindow() As frm_Main
+        Main.USB_Port = Nothing
+        Dim App As Object = MyProject.Application
+        App.GetType().GetMethod("OnCreateMainForm", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(App, Nothing)
+        Dim Window As frm_Main = MyProject.Forms.frm_Main
+        Window.Show()
+        Return Window
+    End Function
+
+    ''' <summary>
+    ''' The main window, connected to the car by its own auto-detect.
+    ''' </summary>
+    Friend Function ConnectedWindow() As frm_Main
+        Dim Window As frm_Main = MainWindow()
+        Window.cmd_Connect.PerformClick()
+        Assert.Equal(Res.Connected, Window.l_State.Text)
+        Return Window
+    End Function
+
+    ''' <summary>
+    ''' Hides the window and drops it, so that the next test gets a new one. (Closing it would end
+    ''' the process.)
+    ''' </summary>
+    Friend Sub Drop(Window As frm_Main)
+        Window.Hide()
+        MyProject.Forms.frm_Main = Nothing
+    End Sub
+End Module
+
+''' <summary>
+''' Works a modal dialog as a user would: when a form of type T (that Matches) shows, Act runs on it
+''' from a UI timer. Check gives back what went wrong in Act, or that the dialog never came.
+''' </summary>
+Friend Class OnDialog(Of T As Form)
+    Private WithEvents Timer As New Timer With {.Interval = 50}
+    Private ReadOnly Act As Action(Of T)
+    Private ReadOnly Matches As Func(Of Form, Boolean)
+    Private Shown As Boolean
+    Private Failure As Exception
+
+    Friend Sub New(Act As Action(Of T), Optional Matches As Func(Of Form, Boolean) = Nothing)
+        Me.Act = Act
+        Me.Matches = If(Matches, Function(Dialog) True)
+        Timer.Start()
+    End Sub
+
+    Private Sub Timer_Tick(sender As Object, e As EventArgs) Handles Timer.Tick
+        For Each Dialog As Form In Application.OpenForms
+            If TypeOf Dialog Is T AndAlso Dialog.Visible AndAlso Matches(Dialog) Then
+                Timer.Stop()
+                Shown = True
+                Try
+                    Act(DirectCast(Dialog, T))
+                Catch ex As Exception
+                    Failure = ex
+                    Dialog.Hide()
+                End Try
+                Return
+            End If
+        Next
+    End Sub
+
+    Friend Sub Check()
+        Timer.Stop()
+        If Failure IsNot Nothing Then Throw New Exception(Failure.Message, Failure)
+        Assert.True(Shown, GetType(T).Name & " did not show")
+    End Sub
+End Class
+
+''' <summary>
+''' Answers the next message box with the button whose text is Button, and keeps its text.
+''' </summary>
+Friend Class OnMessage
+    Private ReadOnly Dialog As OnDialog(Of Form)
+    Friend Text As String
+
+    Friend Sub New(Button As String)
+        Dialog = New OnDialog(Of Form)(Sub(Box)
+                                           Text = CStr(Box.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Box))
+                                           Box.Controls.OfType(Of Button)().First(Function(b) b.Text = Button).PerformClick()
+                                       End Sub, Function(Box) Box.GetType().Name = "MessageBoxForm")
+    End Sub
+
+    Friend Sub Check()
+        Dialog.Check()
+    End Sub
+End Class
