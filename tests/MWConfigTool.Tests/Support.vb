@@ -23,13 +23,18 @@ Friend NotInheritable Class StandIn
     End Sub
 
     ''' <summary>
-    ''' The measuring car on /dev/ttyUSB0. An uploaded firmware image goes to Image.
+    ''' Where the car writes an uploaded firmware image.
     ''' </summary>
-    Friend Shared Function Car(Optional Image As String = "/tmp/measuring-car-test.bin") As StandIn
-        File.Delete(Image)
+    Friend Const CarImage As String = "/tmp/measuring-car-test.bin"
+
+    ''' <summary>
+    ''' The measuring car on /dev/ttyUSB0, with its factory settings.
+    ''' </summary>
+    Friend Shared Function Car() As StandIn
+        File.Delete(CarImage)
         Dim Started As Date = Now
         ' The car program sends its first header half a second after it has started.
-        Return New StandIn(Repo("stubs/measuring-car.sh") & " " & Image,
+        Return New StandIn(Repo("stubs/measuring-car.sh") & " " & CarImage,
                            Function() File.Exists("/dev/ttyUSB0") AndAlso Now > Started.AddSeconds(2))
     End Function
 

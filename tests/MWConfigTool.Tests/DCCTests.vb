@@ -1,0 +1,55 @@
+Imports MW_ConfigTool
+Imports Xunit
+
+Public Class DCCTests
+    <Fact>
+    Public Sub ReadsAndWritesTheCarsAddresses()
+        Using Car As StandIn = StandIn.Car()
+            Dim Window As frm_Main = ConnectedWindow()
+            Try
+                Dim Change As New OnDialog(Of frm_DCCConfig)(
+                    Sub(Dialog)
+                        ' The designer's 3 stays until the car answers.
+                        Assert.True(WaitFor(Function() Dialog.num_DCC_Address.Value <> 3), "no answer from the car")
+                        Assert.Equal(1000D, Dialog.num_DCC_Address.Value)
+                        Assert.Equal(3D, Dialog.num_Lok_Address.Value)
+                        Assert.True(Dialog.chk_Lok_Address_Auto.Checked)
+                        Dialog.num_DCC_Address.Value = 2000
+                        Dialog.num_Lok_Address.Value = 1234
+                        Dialog.chk_Lok_Address_Auto.Checked = False
+                        Dialog.cmd_Set.PerformClick()
+                    End Sub)
+                Window.cmd_DCCConfig.PerformClick()
+                Change.Check()
+
+                Dim Reread As New OnDialog(Of frm_DCCConfig)(
+                    Sub(Dialog)
+                        Assert.True(WaitFor(Function() Dialog.num_DCC_Address.Value <> 3), "no answer from the car")
+                        Assert.Equal(2000D, Dialog.num_DCC_Address.Value)
+                        Assert.Equal(1234D, Dialog.num_Lok_Address.Value)
+                        Assert.False(Dialog.chk_Lok_Address_Auto.Checked)
+                        Dialog.cmd_Cancel.PerformClick()
+                    End Sub)
+                Window.cmd_DCCConfig.PerformClick()
+                Reread.Check()
+            Finally
+                Drop(Window)
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LocoAddressOutsideThreeTo2000LeavesTheField()
+        Dim Dialog As New frm_DCCConfig(Nothing)
+        Dialog.Show()
+        Try
+            ' DCC address 2000, loco address 1, auto off.
+            Dialog.Port_ReceivePacket("A07D0000100")
+            Assert.Equal(2000D, Dialog.num_DCC_Address.Value)
+            Assert.Equal(3D, Dialog.num_Lok_Address.Value)
+            Assert.False(Dialog.chk_Lok_Address_Auto.Checked)
+        Finally
+            Dialog.Close()
+        End Try
+    End Sub
+End Class
