@@ -70,10 +70,10 @@ Public Class DisplayLayout_Small
                 Value.Text = "0,00 m/s"
             Case DisplayPage.ParameterType_e.SPEED_IPS
                 Label.Text = Get_LabelText(Header_e.Speed)
-                Value.Text = "0,0 ft/s"
+                Value.Text = "0,0 in/s"
             Case DisplayPage.ParameterType_e.SPEED_FPS
                 Label.Text = Get_LabelText(Header_e.Speed)
-                Value.Text = "0,0 in/s"
+                Value.Text = "0,0 ft/s"
             Case DisplayPage.ParameterType_e.SPEED_KMH_H0
                 Label.Text = Get_LabelText(Header_e.Speed)
                 Value.Text = "0,0 km/h"

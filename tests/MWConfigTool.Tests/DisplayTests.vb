@@ -67,4 +67,14 @@ Public Class DisplayTests
             Dialog.Close()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub SmallLayoutShowsEachSpeedInItsUnit()
+        Dim Page As New DisplayLayout_Small()
+        Page.Parameter_1 = DisplayPage.ParameterType_e.SPEED_IPS
+        Page.Parameter_2 = DisplayPage.ParameterType_e.SPEED_FPS
+        Assert.Equal("0,0 in/s", Page.l_Value1.Text)
+        Assert.Equal("0,0 ft/s", Page.l_Value2.Text)
+        Assert.Equal(Res.Label_Speed, Page.l_Label1.Text)
+    End Sub
 End Class
