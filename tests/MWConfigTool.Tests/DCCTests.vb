@@ -2,15 +2,20 @@ Imports MW_ConfigTool
 Imports Xunit
 
 Public Class DCCTests
+    ''' <summary>
+    ''' Waits for the car's answer: the designer's 3 stays in the DCC address until then.
+    ''' </summary>
+    Friend Shared Sub WaitForAnswer(Dialog As frm_DCCConfig)
+        Assert.True(WaitFor(Function() Dialog.num_DCC_Address.Value <> 3), "no answer from the car")
+    End Sub
+
     <Fact>
     Public Sub ReadsAndWritesTheCarsAddresses()
-        Using Car As StandIn = StandIn.Car()
-            Dim Window As frm_Main = ConnectedWindow()
-            Try
-                Dim Change As New OnDialog(Of frm_DCCConfig)(
+        WithCar(
+            Sub(Window)
+                Use(Of frm_DCCConfig)(Window.cmd_DCCConfig,
                     Sub(Dialog)
-                        ' The designer's 3 stays until the car answers.
-                        Assert.True(WaitFor(Function() Dialog.num_DCC_Address.Value <> 3), "no answer from the car")
+                        WaitForAnswer(Dialog)
                         Assert.Equal(1000D, Dialog.num_DCC_Address.Value)
                         Assert.Equal(3D, Dialog.num_Lok_Address.Value)
                         Assert.True(Dialog.chk_Lok_Address_Auto.Checked)
@@ -19,23 +24,15 @@ Public Class DCCTests
                         Dialog.chk_Lok_Address_Auto.Checked = False
                         Dialog.cmd_Set.PerformClick()
                     End Sub)
-                Window.cmd_DCCConfig.PerformClick()
-                Change.Check()
-
-                Dim Reread As New OnDialog(Of frm_DCCConfig)(
+                Use(Of frm_DCCConfig)(Window.cmd_DCCConfig,
                     Sub(Dialog)
-                        Assert.True(WaitFor(Function() Dialog.num_DCC_Address.Value <> 3), "no answer from the car")
+                        WaitForAnswer(Dialog)
                         Assert.Equal(2000D, Dialog.num_DCC_Address.Value)
                         Assert.Equal(1234D, Dialog.num_Lok_Address.Value)
                         Assert.False(Dialog.chk_Lok_Address_Auto.Checked)
                         Dialog.cmd_Cancel.PerformClick()
                     End Sub)
-                Window.cmd_DCCConfig.PerformClick()
-                Reread.Check()
-            Finally
-                Drop(Window)
-            End Try
-        End Using
+            End Sub)
     End Sub
 
     <Fact>

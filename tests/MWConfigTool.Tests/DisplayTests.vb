@@ -5,10 +5,9 @@ Imports Xunit
 Public Class DisplayTests
     <Fact>
     Public Sub ShowsChangesAndAddsPages()
-        Using Car As StandIn = StandIn.Car()
-            Dim Window As frm_Main = ConnectedWindow()
-            Try
-                Dim Work As New OnDialog(Of frm_DisplayConfig)(
+        WithCar(
+            Sub(Window)
+                Use(Of frm_DisplayConfig)(Window.cmd_DisplayConfig,
                     Sub(Dialog)
                         ' The car's page 0: the speed in km/h (H0) over the distance in m.
                         Assert.True(WaitFor(Function() Dialog.cb_Value1.SelectedIndex = 5), "no page 0 from the car")
@@ -44,12 +43,7 @@ Public Class DisplayTests
                         Assert.False(Dialog.cmd_PreviousPage.Enabled)
                         Dialog.cmd_OK.PerformClick()
                     End Sub)
-                Window.cmd_DisplayConfig.PerformClick()
-                Work.Check()
-            Finally
-                Drop(Window)
-            End Try
-        End Using
+            End Sub)
     End Sub
 
     <Fact>

@@ -99,23 +99,59 @@ Friend Module UI
     End Function
 
     ''' <summary>
-    ''' The main window, connected to the car by its own auto-detect.
+    ''' Runs Act with a new main window, and drops the window after, so that the next test gets a
+    ''' new one. (Closing it would end the process.)
     ''' </summary>
-    Friend Function ConnectedWindow() As frm_Main
+    Friend Sub WithWindow(Act As Action(Of frm_Main))
         Dim Window As frm_Main = MainWindow()
-        Window.cmd_Connect.PerformClick()
-        Assert.Equal(Res.Connected, Window.l_State.Text)
-        Return Window
-    End Function
+        Try
+            Act(Window)
+        Finally
+            Window.Hide()
+            MyProject.Forms.frm_Main = Nothing
+        End Try
+    End Sub
 
     ''' <summary>
-    ''' Hides the window and drops it, so that the next test gets a new one. (Closing it would end
-    ''' the process.)
+    ''' Runs Act with the main window connected, by its own auto-detect, to a newly started car.
     ''' </summary>
-    Friend Sub Drop(Window As frm_Main)
-        Window.Hide()
-        MyProject.Forms.frm_Main = Nothing
+    Friend Sub WithCar(Act As Action(Of frm_Main))
+        Using Car As StandIn = StandIn.Car()
+            WithWindow(Sub(Window)
+                           Window.cmd_Connect.PerformClick()
+                           Assert.Equal(Res.Connected, Window.l_State.Text)
+                           ' Auto-detect's thread closes its trial port just after this; a user's
+                           ' next click comes later than that.
+                           Assert.True(WaitFor(Function() Not Main.USB_Port.IsOpen), "port left open")
+                           Act(Window)
+                       End Sub)
+        End Using
     End Sub
+
+    ''' <summary>
+    ''' Clicks Button and works the modal dialog of type T that it opens with Act.
+    ''' </summary>
+    Friend Sub Use(Of T As Form)(Button As Button, Act As Action(Of T))
+        Dim Dialog As New OnDialog(Of T)(Act)
+        Button.PerformClick()
+        Dialog.Check()
+    End Sub
+
+    ''' <summary>
+    ''' Clicks Button and answers the message box that it shows with the button Reply. Gives back
+    ''' the message.
+    ''' </summary>
+    Friend Function Answer(Button As Button, Reply As String) As String
+        Dim Text As String = Nothing
+        Dim Box As New OnDialog(Of Form)(
+            Sub(Dialog)
+                Text = CStr(Dialog.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Dialog))
+                Dialog.Controls.OfType(Of Button)().First(Function(b) b.Text = Reply).PerformClick()
+            End Sub, Function(Dialog) Dialog.GetType().Name = "MessageBoxForm")
+        Button.PerformClick()
+        Box.Check()
+        Return Text
+    End Function
 End Module
 
 ''' <summary>
@@ -155,24 +191,5 @@ Friend Class OnDialog(Of T As Form)
         Timer.Stop()
         If Failure IsNot Nothing Then Throw New Exception(Failure.Message, Failure)
         Assert.True(Shown, GetType(T).Name & " did not show")
-    End Sub
-End Class
-
-''' <summary>
-''' Answers the next message box with the button whose text is Button, and keeps its text.
-''' </summary>
-Friend Class OnMessage
-    Private ReadOnly Dialog As OnDialog(Of Form)
-    Friend Text As String
-
-    Friend Sub New(Button As String)
-        Dialog = New OnDialog(Of Form)(Sub(Box)
-                                           Text = CStr(Box.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Box))
-                                           Box.Controls.OfType(Of Button)().First(Function(b) b.Text = Button).PerformClick()
-                                       End Sub, Function(Box) Box.GetType().Name = "MessageBoxForm")
-    End Sub
-
-    Friend Sub Check()
-        Dialog.Check()
     End Sub
 End Class

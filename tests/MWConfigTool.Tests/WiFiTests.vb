@@ -12,10 +12,9 @@ Public Class WiFiTests
 
     <Fact>
     Public Sub ReadsAndWritesTheCarsWiFiSettings()
-        Using Car As StandIn = StandIn.Car()
-            Dim Window As frm_Main = ConnectedWindow()
-            Try
-                Dim Change As New OnDialog(Of frm_WiFiConfig)(
+        WithCar(
+            Sub(Window)
+                Use(Of frm_WiFiConfig)(Window.cmd_WiFiConfig,
                     Sub(Dialog)
                         Assert.True(WaitFor(Function() Field(Dialog.txt_AP_SSID) <> ""), "no answer from the car")
                         Assert.Equal("MW-Car", Field(Dialog.txt_AP_SSID))
@@ -33,10 +32,7 @@ Public Class WiFiTests
                         Dialog.txt_Station_Password.Text = "homepass"
                         Dialog.cmd_Set.PerformClick()
                     End Sub)
-                Window.cmd_WiFiConfig.PerformClick()
-                Change.Check()
-
-                Dim Reread As New OnDialog(Of frm_WiFiConfig)(
+                Use(Of frm_WiFiConfig)(Window.cmd_WiFiConfig,
                     Sub(Dialog)
                         Assert.True(WaitFor(Function() Field(Dialog.txt_AP_SSID) <> ""), "no answer from the car")
                         Assert.Equal("Layout", Field(Dialog.txt_AP_SSID))
@@ -48,12 +44,7 @@ Public Class WiFiTests
                         Assert.Equal("homepass", Field(Dialog.txt_Station_Password))
                         Dialog.cmd_Cancel.PerformClick()
                     End Sub)
-                Window.cmd_WiFiConfig.PerformClick()
-                Reread.Check()
-            Finally
-                Drop(Window)
-            End Try
-        End Using
+            End Sub)
     End Sub
 
     <Fact>
