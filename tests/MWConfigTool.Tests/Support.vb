@@ -113,16 +113,23 @@ Friend Module UI
     End Sub
 
     ''' <summary>
-    ''' Runs Act with the main window connected, by its own auto-detect, to a newly started car.
+    ''' Connects the window to the running car by its own auto-detect.
+    ''' </summary>
+    Friend Sub Connect(Window As frm_Main)
+        Window.cmd_Connect.PerformClick()
+        Assert.Equal(Res.Connected, Window.l_State.Text)
+        ' Auto-detect's thread closes its trial port just after this; a user's next click comes
+        ' later than that.
+        Assert.True(WaitFor(Function() Not Main.USB_Port.IsOpen), "port left open")
+    End Sub
+
+    ''' <summary>
+    ''' Runs Act with the main window connected to a newly started car.
     ''' </summary>
     Friend Sub WithCar(Act As Action(Of frm_Main))
         Using Car As StandIn = StandIn.Car()
             WithWindow(Sub(Window)
-                           Window.cmd_Connect.PerformClick()
-                           Assert.Equal(Res.Connected, Window.l_State.Text)
-                           ' Auto-detect's thread closes its trial port just after this; a user's
-                           ' next click comes later than that.
-                           Assert.True(WaitFor(Function() Not Main.USB_Port.IsOpen), "port left open")
+                           Connect(Window)
                            Act(Window)
                        End Sub)
         End Using
