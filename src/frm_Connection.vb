@@ -110,7 +110,9 @@ Public Class frm_Connection
     '                       Finished Sub
     '-------------------------------------------------------------------------------
     Private Sub Detection_finished()
-        Me.Invoke(New DDetection_finished(AddressOf _Detection_finished))
+        ' A header can come before the dialog has its window. Invoke would throw then, and the
+        ' trial port would stay open; Timer1 closes the dialog instead.
+        If Me.IsHandleCreated Then Me.Invoke(New DDetection_finished(AddressOf _Detection_finished))
     End Sub
 
     Private Delegate Sub DDetection_finished()
