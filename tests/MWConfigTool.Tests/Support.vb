@@ -136,11 +136,20 @@ Friend Module UI
     End Sub
 
     ''' <summary>
+    ''' Clicks Button once its window takes clicks again: the owner of a dialog that has just
+    ''' closed is enabled a moment later, and PerformClick does nothing until then.
+    ''' </summary>
+    Friend Sub Click(Button As Button)
+        Assert.True(WaitFor(Function() Button.CanSelect), Button.Name & " takes no click")
+        Button.PerformClick()
+    End Sub
+
+    ''' <summary>
     ''' Clicks Button and works the modal dialog of type T that it opens with Act.
     ''' </summary>
     Friend Sub Use(Of T As Form)(Button As Button, Act As Action(Of T))
         Dim Dialog As New OnDialog(Of T)(Act)
-        Button.PerformClick()
+        Click(Button)
         Dialog.Check()
     End Sub
 
@@ -155,7 +164,7 @@ Friend Module UI
                 Text = CStr(Dialog.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Dialog))
                 Dialog.Controls.OfType(Of Button)().First(Function(b) b.Text = Reply).PerformClick()
             End Sub, Function(Dialog) Dialog.GetType().Name = "MessageBoxForm")
-        Button.PerformClick()
+        Click(Button)
         Box.Check()
         Return Text
     End Function
@@ -180,7 +189,8 @@ Friend Class OnDialog(Of T As Form)
 
     Private Sub Timer_Tick(sender As Object, e As EventArgs) Handles Timer.Tick
         For Each Dialog As Form In Application.OpenForms
-            If TypeOf Dialog Is T AndAlso Dialog.Visible AndAlso Matches(Dialog) Then
+            ' ShowDialog's loop makes the window: a dialog closed before that would be disposed.
+            If TypeOf Dialog Is T AndAlso Dialog.Visible AndAlso Dialog.IsHandleCreated AndAlso Matches(Dialog) Then
                 Timer.Stop()
                 Shown = True
                 Try

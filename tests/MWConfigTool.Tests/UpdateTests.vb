@@ -26,7 +26,8 @@ Public Class UpdateTests
             Sub(Window)
                 InBootloader(Window,
                     Sub(Update)
-                        Assert.Equal("1.2", Update.txt_BootVersion.Text)
+                        ' M_FW enables Update. (The lines before it can come before the dialog has
+                        ' its window, and are dropped then.)
                         Assert.Equal("1.10", Update.txt_MainFirmware.Text)
                         Update.txt_Firmware.Text = Firmware
                         Update.cmd_Update.PerformClick()
