@@ -189,8 +189,7 @@ Friend Class OnDialog(Of T As Form)
 
     Private Sub Timer_Tick(sender As Object, e As EventArgs) Handles Timer.Tick
         For Each Dialog As Form In Application.OpenForms
-            ' ShowDialog's loop makes the window: a dialog closed before that would be disposed.
-            If TypeOf Dialog Is T AndAlso Dialog.Visible AndAlso Dialog.IsHandleCreated AndAlso Matches(Dialog) Then
+            If TypeOf Dialog Is T AndAlso Dialog.Visible AndAlso Matches(Dialog) AndAlso InLoop(Dialog) Then
                 Timer.Stop()
                 Shown = True
                 Try
@@ -203,6 +202,16 @@ Friend Class OnDialog(Of T As Form)
             End If
         Next
     End Sub
+
+    ''' <summary>
+    ''' Whether Dialog's modal loop runs: ShowDialog disables the other windows just before, while
+    ''' showing the dialog can already run this timer. A dialog closed before its loop is disposed.
+    ''' </summary>
+    Private Shared Function InLoop(Dialog As Form) As Boolean
+        Dim IsEnabled As MethodInfo = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUI").GetMethod("IsEnabled", BindingFlags.Static Or BindingFlags.NonPublic)
+        Return Application.OpenForms.Cast(Of Form)().All(
+            Function(Other) Other Is Dialog OrElse Not Other.Visible OrElse Not CBool(IsEnabled.Invoke(Nothing, New Object() {Other.Handle})))
+    End Function
 
     Friend Sub Check()
         Timer.Stop()
