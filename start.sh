@@ -10,4 +10,4 @@ CAR=$!
 bash stubs/update-server.sh > /dev/null 2>&1 &
 SERVER=$!
 trap 'kill $CAR $SERVER' EXIT
-LC_ALL=en_US.ISO-8859-1 LD_PRELOAD=$PWD/stubs/serial_driver.so mono src/bin/Debug/net48/MWConfigTool.exe
+LC_ALL=en_US.ISO-8859-1 LD_PRELOAD=$PWD/stubs/serial_driver.so FONTCONFIG_FILE=$PWD/stubs/fonts.conf mono src/bin/Debug/net48/MWConfigTool.exe

@@ -4,5 +4,5 @@
 set -e
 cd "$(dirname "$0")/../.."
 bash stubs/build.sh
-export LC_ALL=en_US.ISO-8859-1 LD_PRELOAD=$PWD/stubs/serial_driver.so
+export LC_ALL=en_US.ISO-8859-1 LD_PRELOAD=$PWD/stubs/serial_driver.so FONTCONFIG_FILE=$PWD/stubs/fonts.conf
 xvfb-run -a dotnet test tests/MWConfigTool.Tests "$@"
