@@ -46,7 +46,7 @@ Public Class DisplayLayout_Large
         l_Unit.Text = Unit
         l_Unit_Extra.Text = UnitExtra
         p_Border_Left.Width = LeftBorder
-        If isSign Then
+        If Not isSign Then
             l_Sign.Width = 0
             l_Sign.Text = ""
         Else

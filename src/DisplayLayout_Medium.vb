@@ -72,9 +72,9 @@ Public Class DisplayLayout_Medium
         l_Unit.Text = Unit
         l_Unit_Extra.Text = UnitExtra
         p_Border_Left.Width = LeftBorder
-        ' When isSign is True the sign label is emptied, and when it is False it shows "-". Every
-        ' call that leaves out isSign therefore shows "-".
-        If isSign Then
+        ' When isSign is True the sign label shows "-", and when it is False it is emptied. Every
+        ' call that leaves out isSign therefore shows no sign.
+        If Not isSign Then
             l_Sign.Width = 0
             l_Sign.Text = ""
         Else

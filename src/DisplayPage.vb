@@ -130,7 +130,7 @@ Public Class DisplayPage
 
             ' The parameter is stored for every layout. Small shows it as Parameter_1, while
             ' Medium and Large show it as their main value.
-            Dim DLType As Type = DisplayLayout.GetType
+            Dim DLType As Type = DisplayLayout?.GetType
 
             If DLType = GetType(DisplayLayout_Small) Then
                 DirectCast(DisplayLayout, DisplayLayout_Small).Parameter_1 = value
@@ -154,7 +154,7 @@ Public Class DisplayPage
 
             ' Only Small and Medium show a second value (Medium as its sub value). With Large the
             ' value is stored but not shown.
-            Dim DLType As Type = DisplayLayout.GetType
+            Dim DLType As Type = DisplayLayout?.GetType
 
             If DLType = GetType(DisplayLayout_Small) Then
                 DirectCast(DisplayLayout, DisplayLayout_Small).Parameter_2 = value
@@ -177,7 +177,7 @@ Public Class DisplayPage
 
             ' Parameters 3 to 6 are shown only by the Small layout. Other layouts keep the value
             ' without showing it.
-            Dim DLType As Type = DisplayLayout.GetType
+            Dim DLType As Type = DisplayLayout?.GetType
 
             If DLType = GetType(DisplayLayout_Small) Then
                 DirectCast(DisplayLayout, DisplayLayout_Small).Parameter_3 = value
@@ -196,7 +196,7 @@ Public Class DisplayPage
                 _ParameterType4 = ParameterType_e.EMPTY
             End If
 
-            Dim DLType As Type = DisplayLayout.GetType
+            Dim DLType As Type = DisplayLayout?.GetType
 
             If DLType = GetType(DisplayLayout_Small) Then
                 DirectCast(DisplayLayout, DisplayLayout_Small).Parameter_4 = value
@@ -215,7 +215,7 @@ Public Class DisplayPage
                 _ParameterType5 = ParameterType_e.EMPTY
             End If
 
-            Dim DLType As Type = DisplayLayout.GetType
+            Dim DLType As Type = DisplayLayout?.GetType
 
             If DLType = GetType(DisplayLayout_Small) Then
                 DirectCast(DisplayLayout, DisplayLayout_Small).Parameter_5 = value
@@ -234,7 +234,7 @@ Public Class DisplayPage
                 _ParameterType6 = ParameterType_e.EMPTY
             End If
 
-            Dim DLType As Type = DisplayLayout.GetType
+            Dim DLType As Type = DisplayLayout?.GetType
 
             If DLType = GetType(DisplayLayout_Small) Then
                 DirectCast(DisplayLayout, DisplayLayout_Small).Parameter_6 = value

@@ -71,4 +71,20 @@ Public Class DisplayTests
         Assert.Equal("0,0 ft/s", Page.l_Value2.Text)
         Assert.Equal(Res.Label_Speed, Page.l_Label1.Text)
     End Sub
+
+    <Fact>
+    Public Sub MediumLayoutShowsASignOnlyForSignedValues()
+        Dim Page As New DisplayLayout_Medium()
+        Page.Parameter_Main = DisplayPage.ParameterType_e.SLOPEX
+        Assert.Equal("-", Page.l_Sign.Text)
+        Page.Parameter_Main = DisplayPage.ParameterType_e.LOKADDR
+        Assert.Equal("", Page.l_Sign.Text)
+    End Sub
+
+    <Fact>
+    Public Sub EmptyPageKeepsItsValues()
+        Dim Page As New DisplayPage(1, DisplayPage.DisplayLayout_e.Empty, DisplayPage.ParameterType_e.VOLTAGE, 0, 0, 0, 0, 0)
+        Assert.Equal(DisplayPage.ParameterType_e.VOLTAGE, Page.ParameterType1)
+        Assert.Empty(Page.Panel3.Controls)
+    End Sub
 End Class
