@@ -31,6 +31,9 @@ Public Class USB_Port
                 If (Not SerialPort.IsOpen) Then
                     SerialPort.Open()
                     If SerialPort.IsOpen Then
+                        ' A Disconnect before this one left Abort set, which would end the new
+                        ' receive thread at once.
+                        Abort = False
                         Thread = New Thread(AddressOf Receive)
                         Thread.Start()
                         Return True
@@ -93,7 +96,8 @@ Public Class USB_Port
         Debug.Print(Data)
 
         If isOpen Then
-            SerialPort.Write(System.Text.Encoding.Default.GetBytes(Data), 0, Data.Count)
+            Dim Bytes() As Byte = System.Text.Encoding.Default.GetBytes(Data)
+            SerialPort.Write(Bytes, 0, Bytes.Length)
         End If
     End Sub
 

@@ -53,6 +53,21 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub PortReceivesAgainAfterADisconnect()
+        Using Car As StandIn = StandIn.Car()
+            Dim Headers As Integer = 0
+            Dim Port As New USB_Port(New IO.Ports.SerialPort("/dev/ttyUSB0", 250000))
+            AddHandler Port.ReceivePacket, Sub(Line) If Line = "|PMW|" Then Headers += 1
+            Port.Connect()
+            Port.Disconnect()
+            Headers = 0
+            Assert.True(Port.Connect())
+            Assert.True(WaitFor(Function() Headers > 0), "nothing received")
+            Port.Disconnect()
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub LosingThePortDisconnects()
         Using Car As StandIn = StandIn.Car()
             WithWindow(Sub(Window)
