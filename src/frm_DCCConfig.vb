@@ -59,9 +59,11 @@ Public Class frm_DCCConfig
                     Dim DCCAddress As UInt16 = Convert.ToUInt16(Line.Substring(1, 4), 16)
                     Dim LokAddress As UInt16 = Convert.ToUInt16(Line.Substring(5, 4), 16)
                     Dim isAutoAddress As Byte = Convert.ToByte(Line.Substring(9, 2), 16)
-                    num_DCC_Address.Value = DCCAddress
-                    ' NumericUpDown rejects values outside Minimum..Maximum, so out-of-range loco
-                    ' addresses leave the field unchanged.
+                    ' NumericUpDown rejects values outside Minimum..Maximum, so out-of-range DCC and
+                    ' loco addresses leave their field unchanged.
+                    If DCCAddress >= num_DCC_Address.Minimum And DCCAddress <= num_DCC_Address.Maximum Then
+                        num_DCC_Address.Value = DCCAddress
+                    End If
                     If LokAddress >= num_Lok_Address.Minimum And LokAddress <= num_Lok_Address.Maximum Then
                         num_Lok_Address.Value = LokAddress
                     End If
@@ -93,6 +95,8 @@ Public Class frm_DCCConfig
     End Sub
 
     Private Sub frm_DCCConfig_Closing(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
+        ' Without a port, a retry after closing would throw.
+        Timer1.Stop()
         If Not Port Is Nothing Then
             If Port.isOpen Then
                 Port.Disconnect(0)

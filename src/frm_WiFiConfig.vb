@@ -145,6 +145,8 @@ Public Class frm_WiFiConfig
     End Sub
 
     Private Sub WiFiConfigForm_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
+        ' Without a port, a retry after closing would throw.
+        Timer1.Stop()
         If Not Port Is Nothing AndAlso Port.isOpen Then
             Port.Disconnect(0)
         End If

@@ -36,7 +36,7 @@ Public Class DCCTests
     End Sub
 
     <Fact>
-    Public Sub LocoAddressOutsideThreeTo2000LeavesTheField()
+    Public Sub AddressesOutsideThreeTo2000LeaveTheirFields()
         Dim Dialog As New frm_DCCConfig(Nothing)
         Dialog.Show()
         Try
@@ -45,8 +45,18 @@ Public Class DCCTests
             Assert.Equal(2000D, Dialog.num_DCC_Address.Value)
             Assert.Equal(3D, Dialog.num_Lok_Address.Value)
             Assert.False(Dialog.chk_Lok_Address_Auto.Checked)
+            ' DCC address 1, loco address 5, auto on.
+            Dialog.Port_ReceivePacket("A0001000501")
+            Assert.Equal(2000D, Dialog.num_DCC_Address.Value)
+            Assert.Equal(5D, Dialog.num_Lok_Address.Value)
+            Assert.True(Dialog.chk_Lok_Address_Auto.Checked)
         Finally
             Dialog.Close()
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub CancelBeforeTheCarAnswers()
+        CancelBeforeAnAnswer(New frm_DCCConfig(Nothing), Function(Dialog) Dialog.cmd_Cancel)
     End Sub
 End Class

@@ -154,6 +154,17 @@ Friend Module UI
     End Sub
 
     ''' <summary>
+    ''' Shows Dialog and cancels it with its Cancel button before any answer has come, then keeps
+    ''' the UI running for longer than the dialog's retries take.
+    ''' </summary>
+    Friend Sub CancelBeforeAnAnswer(Of T As Form)(Dialog As T, Cancel As Func(Of T, Button))
+        Dim Closing As New OnDialog(Of T)(Sub(Shown) Cancel(Shown).PerformClick())
+        Dialog.ShowDialog()
+        Closing.Check()
+        WaitFor(Function() False, 1)
+    End Sub
+
+    ''' <summary>
     ''' Clicks Button and answers the message box that it shows with the button Reply. Gives back
     ''' the message.
     ''' </summary>

@@ -61,4 +61,9 @@ Public Class WiFiTests
             Dialog.Close()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub CancelBeforeTheCarAnswers()
+        CancelBeforeAnAnswer(New frm_WiFiConfig(Nothing), Function(Dialog) Dialog.cmd_Cancel)
+    End Sub
 End Class
