@@ -115,6 +115,9 @@ Public Class frm_Update
                             pb_UpdateState.Style = ProgressBarStyle.Continuous
                             gb_Update.Enabled = False
                         Case "|PMW|"
+                            ' A header sent just before the car took the escape byte is not the
+                            ' restarted application: the car is still on its way to bootloader mode.
+                            If Not isBootloader Then Exit Select
                             l_Progress.Text = "Application running"
                             ' The cursor and flag must be reset before Close. A wait cursor makes
                             ' the Closing handler cancel, and the bootloader flag would make it
@@ -152,7 +155,7 @@ Public Class frm_Update
                 If Line.Length >= 2 AndAlso Line.Substring(0, 2) = "OK" Then
                     Invoke(New D_RefreshProgressBar(AddressOf _RefreshProgressBar), New Object() {UpdateDataPage_ptr})
                     ' Another page is requested only when a full 264 bytes remain after the
-                    ' pointer. For a 1000 byte file, pages 0 to 2 are sent and then the finish
+                    ' pointer. For a 1000 byte file, pages 0 to 3 are sent and then the finish
                     ' command.
                     If UpdateData.Length >= (UpdateData_ptr + 264) Then
                         If Not Port Is Nothing AndAlso Port.isOpen Then
@@ -201,12 +204,13 @@ Public Class frm_Update
     Private Sub cmd_Update_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_Update.Click
         If My.Computer.FileSystem.FileExists(txt_Firmware.Text) Then
 
-            Dim fs As New IO.FileStream(txt_Firmware.Text, IO.FileMode.Open)
-            ReDim UpdateData(fs.Length - 1)
+            Dim fs As New IO.FileStream(txt_Firmware.Text, IO.FileMode.Open, IO.FileAccess.Read)
+            ' The data is filled up with zeros to whole pages of 264 bytes, so 1000 bytes give 1056.
+            ReDim UpdateData(Math.Ceiling(fs.Length / 264) * 264 - 1)
             fs.Read(UpdateData, 0, fs.Length)
             fs.Close()
 
-            ' The division is rounded to an Integer, so 1000 bytes give 3.79 and a maximum of 4.
+            ' The data holds whole pages, so 1000 bytes give 4 pages and a maximum of 4.
             ' _RefreshProgressBar ignores values above this maximum.
             pb_UpdateState.Maximum = UpdateData.Count() / 264
             pb_UpdateState.Value = 0

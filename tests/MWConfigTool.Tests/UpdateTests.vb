@@ -19,21 +19,26 @@ Public Class UpdateTests
     <Fact>
     Public Sub UpdateSendsTheFileToTheCar()
         Dim Firmware As String = Path.GetTempFileName()
-        Dim Data(791) As Byte
+        Dim Data(999) As Byte
         Call New Random(1).NextBytes(Data)
         File.WriteAllBytes(Firmware, Data)
-        WithCar(
-            Sub(Window)
-                InBootloader(Window,
-                    Sub(Update)
-                        ' M_FW enables Update. (The lines before it can come before the dialog has
-                        ' its window, and are dropped then.)
-                        Assert.Equal("1.10", Update.txt_MainFirmware.Text)
-                        Update.txt_Firmware.Text = Firmware
-                        Update.cmd_Update.PerformClick()
-                    End Sub)
-                Assert.Equal(Data, File.ReadAllBytes(StandIn.CarImage))
-            End Sub)
+        ' Another program has the file open for reading.
+        Using Viewer As New FileStream(Firmware, FileMode.Open, FileAccess.Read, FileShare.Read)
+            WithCar(
+                Sub(Window)
+                    InBootloader(Window,
+                        Sub(Update)
+                            ' M_FW enables Update. (The lines before it can come before the dialog has
+                            ' its window, and are dropped then.)
+                            Assert.Equal("1.10", Update.txt_MainFirmware.Text)
+                            Update.txt_Firmware.Text = Firmware
+                            Update.cmd_Update.PerformClick()
+                        End Sub)
+                    ' The last page is filled up with zeros.
+                    ReDim Preserve Data(1055)
+                    Assert.Equal(Data, File.ReadAllBytes(StandIn.CarImage))
+                End Sub)
+        End Using
     End Sub
 
     <Fact>
