@@ -97,6 +97,8 @@ Public Class frm_Connection
             Loop While TestPort.IsOpen = True
             TestPort.Close()
         Catch ex As Exception
+            ' An opened port is closed here too, or no later Open of it would succeed.
+            If TestPort IsNot Nothing Then TestPort.Close()
             TestPort = Nothing
         End Try
     End Sub
