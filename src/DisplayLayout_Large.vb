@@ -73,7 +73,7 @@ Public Class DisplayLayout_Large
         Me.OnClick(e)
     End Sub
 
-    Private Sub DisplayLayout_231_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub DisplayLayout_Large_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         ' This runs once on Load, so controls added afterwards do not forward their clicks.
         For Each Control As Control In Me.Controls
             Add_Control_Handler(Control)

@@ -107,7 +107,7 @@ Public Class DisplayLayout_Medium
     ''' This runs on Load, after InitializeComponent has built every child. Controls added later do
     ''' not forward their clicks.
     ''' </summary>
-    Private Sub DisplayLayout_231_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub DisplayLayout_Medium_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         For Each tmp As Control In Me.Controls
             Add_Control_Handler(tmp)
         Next
