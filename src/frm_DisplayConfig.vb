@@ -281,7 +281,7 @@ Public Class frm_DisplayConfig
         SendDisplayData(CurrentPage)
     End Sub
 
-    Private Sub cmd_Cancel_Click(sender As Object, e As EventArgs) Handles cmd_OK.Click
+    Private Sub cmd_OK_Click(sender As Object, e As EventArgs) Handles cmd_OK.Click
         Me.Close()
     End Sub
 
