@@ -36,10 +36,10 @@ Public Class frm_Connection
         For Each c In Control.Controls
             AddKeyDownHandler(c)
         Next
-        AddHandler Control.KeyDown, AddressOf Form1_KeyDown
+        AddHandler Control.KeyDown, AddressOf frm_Connection_KeyDown
     End Sub
 
-    Private Sub Form1_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
+    Private Sub frm_Connection_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If

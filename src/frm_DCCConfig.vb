@@ -28,10 +28,10 @@ Public Class frm_DCCConfig
 
         'Adds the keydown handler to the current control here.
         'This Is done here so that the subcontrols are done first.
-        AddHandler Control.KeyDown, AddressOf Form1_KeyDown
+        AddHandler Control.KeyDown, AddressOf frm_DCCConfig_KeyDown
     End Sub
 
-    Private Sub Form1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub frm_DCCConfig_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If

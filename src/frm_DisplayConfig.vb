@@ -61,10 +61,10 @@ Public Class frm_DisplayConfig
         For Each Child As Control In Control.Controls
             AddKeyDownHandler(Child)
         Next
-        AddHandler Control.KeyDown, AddressOf Me.Form1_KeyDown
+        AddHandler Control.KeyDown, AddressOf Me.frm_DisplayConfig_KeyDown
     End Sub
 
-    Private Sub Form1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub frm_DisplayConfig_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If

@@ -92,11 +92,11 @@ Public Class frm_Main
     ''' <summary>
     ''' End stops the whole process, including any dialogs still open.
     ''' </summary>
-    Private Sub Form1_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Closed
+    Private Sub frm_Main_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Closed
         End
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frm_Main_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Dim textSize As Size
 
         Me.Text = "SOLDERA Messwagen ConfigTool v" & CT_VERSION

@@ -28,10 +28,10 @@ Public Class frm_ManuellConnect
             AddKeyDownHandler(C)
         Next
 
-        AddHandler Control.KeyDown, New System.Windows.Forms.KeyEventHandler(AddressOf Form1_KeyDown)
+        AddHandler Control.KeyDown, New System.Windows.Forms.KeyEventHandler(AddressOf frm_ManuellConnect_KeyDown)
     End Sub
 
-    Private Sub Form1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub frm_ManuellConnect_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If

@@ -59,10 +59,10 @@ Public Class frm_Update
 
         ' The handler is added to every control, so Escape closes the form whichever control has
         ' focus.
-        AddHandler Control.KeyDown, AddressOf Form1_KeyDown
+        AddHandler Control.KeyDown, AddressOf frm_Update_KeyDown
     End Sub
 
-    Private Sub Form1_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
+    Private Sub frm_Update_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If

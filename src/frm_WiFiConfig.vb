@@ -36,11 +36,11 @@ Public Class frm_WiFiConfig
             AddKeyDownHandler(ctrl)
         Next
 
-        AddHandler Control.KeyDown, AddressOf Form1_KeyDown
+        AddHandler Control.KeyDown, AddressOf frm_WiFiConfig_KeyDown
 
     End Sub
 
-    Private Sub Form1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub frm_WiFiConfig_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If
