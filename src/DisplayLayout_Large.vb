@@ -1,7 +1,7 @@
 Public Class DisplayLayout_Large
 
     Private Enum Header_e
-        Emtpy
+        Empty
         Speed
         Distance
         SlopeX
@@ -13,7 +13,7 @@ Public Class DisplayLayout_Large
     End Enum
 
     ''' <summary>
-    ''' Emtpy and any unlisted value give an empty header.
+    ''' Empty and any unlisted value give an empty header.
     ''' </summary>
     Private Function Get_MainHeaderText(ByVal Header As Header_e) As String
 
@@ -93,7 +93,7 @@ Public Class DisplayLayout_Large
                 Case DisplayPage.ParameterType_e.EMPTY
                     ' Zero widths and empty texts leave only the blank black area for an empty
                     ' selection.
-                    Set_Main(Header_e.Emtpy, "", 0, "", "")
+                    Set_Main(Header_e.Empty, "", 0, "", "")
                 Case DisplayPage.ParameterType_e.SPEED_CMS
                     ' Placeholder values are fixed strings with a comma as decimal separator; they
                     ' are not formatted from a number.

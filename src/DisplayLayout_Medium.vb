@@ -1,11 +1,11 @@
 Public Class DisplayLayout_Medium
 
     ''' <summary>
-    ''' Emtpy has no Case in either text lookup, so it falls through to Case Else and yields an
+    ''' Empty has no Case in either text lookup, so it falls through to Case Else and yields an
     ''' empty header and label.
     ''' </summary>
     Private Enum Header_e
-        Emtpy = 0
+        Empty = 0
         Speed = 1
         Distance = 2
         SlopeX = 3
@@ -130,7 +130,7 @@ Public Class DisplayLayout_Medium
 
             Select Case _Parameter_Main
                 Case DisplayPage.ParameterType_e.EMPTY
-                    Set_Main(Header_e.Emtpy, "", 0, "", "")
+                    Set_Main(Header_e.Empty, "", 0, "", "")
 
                 Case DisplayPage.ParameterType_e.SPEED_CMS
                     ' The preview values use a comma as the decimal mark. The number of digits in
@@ -205,7 +205,7 @@ Public Class DisplayLayout_Medium
 
             Select Case _Parameter_Sub
                 Case DisplayPage.ParameterType_e.EMPTY
-                    Set_Sub(Header_e.Emtpy, "")
+                    Set_Sub(Header_e.Empty, "")
 
                 Case DisplayPage.ParameterType_e.SPEED_CMS
                     Set_Sub(Header_e.Speed, "0,0 cm/s")

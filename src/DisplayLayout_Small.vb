@@ -6,7 +6,7 @@ Public Class DisplayLayout_Small
     ''' grade caption.
     ''' </summary>
     Private Enum Header_e
-        Emtpy = 0
+        Empty = 0
         Speed
         Distance
         SlopeX
@@ -20,7 +20,7 @@ Public Class DisplayLayout_Small
 #Region "Local Functions"
 
     ''' <summary>
-    ''' Returns the caption resource for a header. Emtpy and any value without a Case give an empty
+    ''' Returns the caption resource for a header. Empty and any value without a Case give an empty
     ''' string, which blanks the caption.
     ''' </summary>
     Private Function Get_LabelText( _
@@ -50,7 +50,7 @@ Public Class DisplayLayout_Small
     ''' Fills one row: the left label gets the caption and the right label a sample value in the
     ''' unit of the chosen parameter type.
     ''' </summary>
-    Private Sub Set_Paramter( _
+    Private Sub Set_Parameter( _
             ByVal Type As DisplayPage.ParameterType_e, _
             ByRef Label As Label, _
             ByVal Value As Label _
@@ -137,7 +137,7 @@ Public Class DisplayLayout_Small
             End If
             ' This runs on every set, even when the value is unchanged, so assigning the same type
             ' again refreshes the row.
-            Set_Paramter(_Parameter_1, l_Label1, l_Value1)
+            Set_Parameter(_Parameter_1, l_Label1, l_Value1)
         End Set
     End Property
 
@@ -152,7 +152,7 @@ Public Class DisplayLayout_Small
             Else
                 _Parameter_2 = DisplayPage.ParameterType_e.EMPTY
             End If
-            Set_Paramter(_Parameter_2, l_Label2, l_Value2)
+            Set_Parameter(_Parameter_2, l_Label2, l_Value2)
         End Set
     End Property
 
@@ -167,7 +167,7 @@ Public Class DisplayLayout_Small
             Else
                 _Parameter_3 = DisplayPage.ParameterType_e.EMPTY
             End If
-            Set_Paramter(_Parameter_3, l_Label3, l_Value3)
+            Set_Parameter(_Parameter_3, l_Label3, l_Value3)
         End Set
     End Property
 
@@ -182,7 +182,7 @@ Public Class DisplayLayout_Small
             Else
                 _Parameter_4 = DisplayPage.ParameterType_e.EMPTY
             End If
-            Set_Paramter(_Parameter_4, l_Label4, l_Value4)
+            Set_Parameter(_Parameter_4, l_Label4, l_Value4)
         End Set
     End Property
 
@@ -197,7 +197,7 @@ Public Class DisplayLayout_Small
             Else
                 _Parameter_5 = DisplayPage.ParameterType_e.EMPTY
             End If
-            Set_Paramter(_Parameter_5, l_Label5, l_Value5)
+            Set_Parameter(_Parameter_5, l_Label5, l_Value5)
         End Set
     End Property
 
@@ -212,7 +212,7 @@ Public Class DisplayLayout_Small
             Else
                 _Parameter_6 = DisplayPage.ParameterType_e.EMPTY
             End If
-            Set_Paramter(_Parameter_6, l_Label6, l_Value6)
+            Set_Parameter(_Parameter_6, l_Label6, l_Value6)
         End Set
     End Property
 

@@ -35,7 +35,7 @@ Public Class frm_DisplayConfig
 #End Region
 
     Dim isActive As Boolean = False
-    Dim CurenntDisplayIndex = 0
+    Dim CurrentDisplayIndex = 0
     Dim isLastDisplay As Boolean = False
     Dim isDisplayLoad As Boolean = True
 
@@ -50,7 +50,7 @@ Public Class frm_DisplayConfig
         Port.Send("<RD00>")
         Port.Send("<WP00>")
         Port.Send("<RD01>")
-        CurenntDisplayIndex = 0
+        CurrentDisplayIndex = 0
         Timer1.Start()
         ' Hooks every control so Escape closes the form whichever child has focus. Controls added
         ' later are not hooked.
@@ -111,7 +111,7 @@ Public Class frm_DisplayConfig
             Dim Value_6 As Byte = Convert.ToByte(Line.Substring(15, 2), 16)
             If Value_6 >= 17 Then Value_6 = 0
 
-            If CurenntDisplayIndex = Display_ID Then
+            If CurrentDisplayIndex = Display_ID Then
                 ' Filling the combo boxes raises their SelectedIndexChanged handlers. The flag
                 ' keeps SendDisplayData from writing the device's own values back to it.
                 isDisplayLoad = True
@@ -145,7 +145,7 @@ Public Class frm_DisplayConfig
                 ' The first reply for the current page ends the startup retries.
                 Timer1.Stop()
                 isActive = True
-            ElseIf CurenntDisplayIndex + 1 = Display_ID Then
+            ElseIf CurrentDisplayIndex + 1 = Display_ID Then
                 ' Only the reply for the following page gets here. The button depends on the
                 ' current page's layout, so that reply must come after the current page's reply,
                 ' as the send order makes it. A following page with layout 0 offers "+" to add a
@@ -313,7 +313,7 @@ Public Class frm_DisplayConfig
         Port.Send("<WP" & Hex(PageIndex).PadLeft(2, "0"c) & ">")
         ' As in the constructor: the reply for PageIndex + 1 sets the next button.
         Port.Send("<RD" & Hex(PageIndex + 1).PadLeft(2, "0"c) & ">")
-        CurenntDisplayIndex = PageIndex
+        CurrentDisplayIndex = PageIndex
     End Sub
 
     Private Sub cmd_NextPage_Click(sender As Object, e As EventArgs) Handles cmd_NextPage.Click
@@ -326,7 +326,7 @@ Public Class frm_DisplayConfig
         Port.Send("<RD" & Hex(PageIndex).PadLeft(2, "0"c) & ">")
         Port.Send("<WP" & Hex(PageIndex).PadLeft(2, "0"c) & ">")
         Port.Send("<RD" & Hex(PageIndex + 1).PadLeft(2, "0"c) & ">")
-        CurenntDisplayIndex = PageIndex
+        CurrentDisplayIndex = PageIndex
     End Sub
 
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
@@ -341,7 +341,7 @@ Public Class frm_DisplayConfig
         Port.Send("<RD00>")
         Port.Send("<WP00>")
         Port.Send("<RD01>")
-        CurenntDisplayIndex = 0
+        CurrentDisplayIndex = 0
 
     End Sub
 End Class
