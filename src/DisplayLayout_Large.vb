@@ -88,7 +88,7 @@ Public Class DisplayLayout_Large
         Set(ByVal Value As DisplayPage.ParameterType_e)
             ' Values of 17 or more are stored as EMPTY, so the getter never returns them and the
             ' tile is cleared.
-            If CInt(Value) < 17 Then _Parameter_Main = Value Else _Parameter_Main = DisplayPage.ParameterType_e.EMPTY
+            If Value < DisplayPage.ParameterType_e._End_ Then _Parameter_Main = Value Else _Parameter_Main = DisplayPage.ParameterType_e.EMPTY
             Select Case _Parameter_Main
                 Case DisplayPage.ParameterType_e.EMPTY
                     ' Zero widths and empty texts leave only the blank black area for an empty

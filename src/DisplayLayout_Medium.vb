@@ -122,7 +122,7 @@ Public Class DisplayLayout_Medium
             ' Any value of 17 or above is stored as EMPTY and cleared. A negative value passes
             ' this check but matches no Case, so the previous texts stay on screen while the
             ' getter returns the new value.
-            If value < 17 Then
+            If value < DisplayPage.ParameterType_e._End_ Then
                 _Parameter_Main = value
             Else
                 _Parameter_Main = DisplayPage.ParameterType_e.EMPTY
@@ -196,7 +196,7 @@ Public Class DisplayLayout_Medium
         Set(ByVal value As DisplayPage.ParameterType_e)
             ' This follows the same rule as Parameter_Main: 17 or above becomes EMPTY, and a
             ' negative value leaves the sub line unchanged.
-            If value < 17 Then
+            If value < DisplayPage.ParameterType_e._End_ Then
                 _Parameter_Sub = value
             Else
                 _Parameter_Sub = DisplayPage.ParameterType_e.EMPTY

@@ -130,7 +130,7 @@ Public Class DisplayLayout_Small
         Set(ByVal value As DisplayPage.ParameterType_e)
             ' Values of 17 or more are stored and shown as EMPTY, so the getter may not return
             ' what was set. For example, setting 20 reads back as EMPTY.
-            If value < 17 Then
+            If value < DisplayPage.ParameterType_e._End_ Then
                 _Parameter_1 = value
             Else
                 _Parameter_1 = DisplayPage.ParameterType_e.EMPTY
@@ -147,7 +147,7 @@ Public Class DisplayLayout_Small
             Return _Parameter_2
         End Get
         Set(ByVal value As DisplayPage.ParameterType_e)
-            If value < 17 Then
+            If value < DisplayPage.ParameterType_e._End_ Then
                 _Parameter_2 = value
             Else
                 _Parameter_2 = DisplayPage.ParameterType_e.EMPTY
@@ -162,7 +162,7 @@ Public Class DisplayLayout_Small
             Return _Parameter_3
         End Get
         Set(ByVal value As DisplayPage.ParameterType_e)
-            If value < 17 Then
+            If value < DisplayPage.ParameterType_e._End_ Then
                 _Parameter_3 = value
             Else
                 _Parameter_3 = DisplayPage.ParameterType_e.EMPTY
@@ -177,7 +177,7 @@ Public Class DisplayLayout_Small
             Return _Parameter_4
         End Get
         Set(ByVal value As DisplayPage.ParameterType_e)
-            If value < 17 Then
+            If value < DisplayPage.ParameterType_e._End_ Then
                 _Parameter_4 = value
             Else
                 _Parameter_4 = DisplayPage.ParameterType_e.EMPTY
@@ -192,7 +192,7 @@ Public Class DisplayLayout_Small
             Return _Parameter_5
         End Get
         Set(ByVal value As DisplayPage.ParameterType_e)
-            If value < 17 Then
+            If value < DisplayPage.ParameterType_e._End_ Then
                 _Parameter_5 = value
             Else
                 _Parameter_5 = DisplayPage.ParameterType_e.EMPTY
@@ -207,7 +207,7 @@ Public Class DisplayLayout_Small
             Return _Parameter_6
         End Get
         Set(ByVal value As DisplayPage.ParameterType_e)
-            If value < 17 Then
+            If value < DisplayPage.ParameterType_e._End_ Then
                 _Parameter_6 = value
             Else
                 _Parameter_6 = DisplayPage.ParameterType_e.EMPTY

@@ -95,21 +95,21 @@ Public Class frm_DisplayConfig
             Dim Display_Layout As Byte = Convert.ToByte(Line.Substring(3, 2), 16)
             ' cb_LayoutType has four items, so a larger index would make SelectedIndex throw. It
             ' is mapped to 0 instead.
-            If Display_Layout >= 4 Then Display_Layout = 0
+            If Display_Layout >= DisplayPage.DisplayLayout_e._End_ Then Display_Layout = 0
             Dim Value_1 As Byte = Convert.ToByte(Line.Substring(5, 2), 16)
             ' The value lists have 17 items (0..16), so anything larger is mapped to 0 for the
             ' same reason.
-            If Value_1 >= 17 Then Value_1 = 0
+            If Value_1 >= DisplayPage.ParameterType_e._End_ Then Value_1 = 0
             Dim Value_2 As Byte = Convert.ToByte(Line.Substring(7, 2), 16)
-            If Value_2 >= 17 Then Value_2 = 0
+            If Value_2 >= DisplayPage.ParameterType_e._End_ Then Value_2 = 0
             Dim Value_3 As Byte = Convert.ToByte(Line.Substring(9, 2), 16)
-            If Value_3 >= 17 Then Value_3 = 0
+            If Value_3 >= DisplayPage.ParameterType_e._End_ Then Value_3 = 0
             Dim Value_4 As Byte = Convert.ToByte(Line.Substring(11, 2), 16)
-            If Value_4 >= 17 Then Value_4 = 0
+            If Value_4 >= DisplayPage.ParameterType_e._End_ Then Value_4 = 0
             Dim Value_5 As Byte = Convert.ToByte(Line.Substring(13, 2), 16)
-            If Value_5 >= 17 Then Value_5 = 0
+            If Value_5 >= DisplayPage.ParameterType_e._End_ Then Value_5 = 0
             Dim Value_6 As Byte = Convert.ToByte(Line.Substring(15, 2), 16)
-            If Value_6 >= 17 Then Value_6 = 0
+            If Value_6 >= DisplayPage.ParameterType_e._End_ Then Value_6 = 0
 
             If CurrentDisplayIndex = Display_ID Then
                 ' Filling the combo boxes raises their SelectedIndexChanged handlers. The flag
