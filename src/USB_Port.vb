@@ -147,8 +147,7 @@ Public Class USB_Port
 
                     Case Else
                         ' Each byte becomes the character with the same code, 0 to 255.
-                        Dim C As String = ChrW(Data)
-                        Packet &= C
+                        Packet &= ChrW(Data)
 
                 End Select
 

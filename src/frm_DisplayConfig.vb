@@ -16,7 +16,6 @@ Public Class frm_DisplayConfig
             Me.Value1 = Value1
             Me.Value2 = Value2
             Me.Value3 = Value3
-            Me.Value3 = Value3
             Me.Value4 = Value4
             Me.Value5 = Value5
         End Sub

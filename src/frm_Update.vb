@@ -40,7 +40,7 @@ Public Class frm_Update
         Port.Connect()
         ' Sends the escape byte (27) to switch the device into bootloader mode. Timer1 repeats
         ' this until bootloader mode is confirmed.
-        Port.SendByte(Asc(Chr(&H1B)))
+        Port.SendByte(&H1B)
 
         l_Progress.Text = "Start Bootloader"
         Me.Cursor = Cursors.WaitCursor
@@ -281,7 +281,7 @@ Public Class frm_Update
                     If Not Port.isOpen Then
                         Port.Connect()
                     End If
-                    Port.SendByte(Asc(Chr(&H1B)))
+                    Port.SendByte(&H1B)
 
                     l_Progress.Text = "Start Bootloader"
                     Me.Cursor = Cursors.WaitCursor
