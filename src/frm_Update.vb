@@ -238,7 +238,7 @@ Public Class frm_Update
         End If
     End Sub
 
-    Private Sub UpdateForm_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
+    Private Sub frm_Update_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
         ' While a wait cursor is shown, closing is refused.
         If Me.Cursor = Cursors.WaitCursor Then
             e.Cancel = True

@@ -144,7 +144,7 @@ Public Class frm_WiFiConfig
         Me.Close()
     End Sub
 
-    Private Sub WiFiConfigForm_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
+    Private Sub frm_WiFiConfig_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
         ' Without a port, a retry after closing would throw.
         Timer1.Stop()
         If Not Port Is Nothing AndAlso Port.isOpen Then
